@@ -1,5 +1,5 @@
 Public Class frmAnalyze
-    Public Shared objFrmMain As Uninstaller.frmMain
+    Public Shared objFrmMain As frmMain
 
     Private objAnalyze As Analyze
     Private ScanThread As System.Threading.Thread

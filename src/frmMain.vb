@@ -179,9 +179,9 @@ Public Class frmMain
         ElseIf IsLoad = False AndAlso IsTxtAdd = True AndAlso IsDel = False Then
             TextItem = AcclExplorerBar1.Bars(1).Items(0)
             TextItem.Text = livUninstaller.SelectedItems.Item(0).Text
-            TextItem = AcclExplorerBar1.Bars(1).Items(3)
+            TextItem = AcclExplorerBar1.Bars(1).Items(2)
             TextItem.Text = "Size(MB): " & livUninstaller.SelectedItems.Item(0).SubItems(1).Text
-            TextItem = AcclExplorerBar1.Bars(1).Items(4)
+            TextItem = AcclExplorerBar1.Bars(1).Items(3)
             TextItem.Text = "Installed date: " & livUninstaller.SelectedItems.Item(0).SubItems(2).Text
             AcclExplorerBar1.Refresh()
         ElseIf IsLoad = False AndAlso IsTxtAdd = False Then
@@ -203,7 +203,7 @@ Public Class frmMain
             If livUninstaller.SelectedItems.Count > 0 Then
                 Call MenuDelete_Click(Me, Nothing)
             End If
-        ElseIf args.Item Is AcclExplorerBar1.Bars(1).Items(5) Then
+        ElseIf AcclExplorerBar1.Bars.Count = 4 AndAlso args.Item Is AcclExplorerBar1.Bars(1).Items(5) Then
             Call MenuDetails_Click(Me, Nothing)
         ElseIf args.Item.Bar.Text Is "Option" Then
             ' The new check state is stored inverted, then the list is passed to IsNewApp again.
