@@ -76,7 +76,6 @@ Public Class Analyze
     Public Function RemoveRegSubKey(ByVal fullKeyPath As String) As Boolean
         Try
             Dim intSlash As Integer = fullKeyPath.IndexOf("\"c)
-            Dim intLast As Integer = fullKeyPath.LastIndexOf("\"c)
             Dim objHive As RegistryKey
             Select Case fullKeyPath.Substring(0, intSlash)
                 Case "HKEY_LOCAL_MACHINE"
@@ -86,10 +85,9 @@ Public Class Analyze
                 Case Else
                     Return False
             End Select
-            Dim objParent As RegistryKey = objHive
-            If intLast > intSlash Then objParent = objHive.OpenSubKey(fullKeyPath.Substring(intSlash + 1, intLast - intSlash - 1), True)
-            objParent.DeleteSubKeyTree(fullKeyPath.Substring(intLast + 1))
-            objParent.Close()
+            ' Deleted through the hive: under Mono, closing an opened parent would also close the
+            ' handle that the main window keeps on the Uninstall key.
+            objHive.DeleteSubKeyTree(fullKeyPath.Substring(intSlash + 1))
             Return True
         Catch ex As Exception
             Return False
