@@ -7,7 +7,6 @@ Public Class Analyze
     Public Shared objFrmAnalyze As frmAnalyze
 
     Private Const ShellFoldersPath As String = "Software\Microsoft\Windows\CurrentVersion\Explorer\Shell Folders"
-    Private Const UninstallKeyPath As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall"
 
     Private ReadOnly strAppName As String
     Private ReadOnly strFileName As String
@@ -47,7 +46,7 @@ Public Class Analyze
     End Sub
 
     Public Sub SearchRegistry()
-        Dim objUninstall As RegistryKey = Registry.LocalMachine.OpenSubKey(UninstallKeyPath & "\" & strSubKeyName)
+        Dim objUninstall As RegistryKey = Registry.LocalMachine.OpenSubKey(Uninstaller.UninstallKeyPath & "\" & strSubKeyName)
         If Not objUninstall Is Nothing Then
             AddRow(objUninstall.Name, "Uninstall Key", "RegistryInfo")
             objUninstall.Close()

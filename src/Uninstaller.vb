@@ -3,8 +3,7 @@
 ''' the ones that are new since the list was last saved, and removes an entry.
 ''' </summary>
 Public Class Uninstaller
-    Private Const UninstallKeyPath As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall"
-    Private Const SettingsKeyPath As String = "Software\Uninstaller"
+    Friend Const UninstallKeyPath As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall"
 
     Private objUninstallKey As RegistryKey
     Private blnNotMarkedRED As Boolean

@@ -2,7 +2,8 @@
 ''' What the forms share: the trial check, the list sort, and the registry backup and restore.
 ''' </summary>
 Module modCommon
-    Private Const SettingsKeyPath As String = "Software\Uninstaller"
+    ''' <summary>Where the program keeps its own settings, under HKEY_CURRENT_USER.</summary>
+    Friend Const SettingsKeyPath As String = "Software\Uninstaller"
     Private Const TrialDays As Integer = 30
 
     ''' <summary>True once a registry backup was made in this run.</summary>
