@@ -153,12 +153,13 @@ Public Class AnalyzeTests
         Environment.SetEnvironmentVariable("PATH", explorerFolder & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Dim dialog As frmAnalyze = Analyze("Widget")
         Using answers As New DialogAnswers()
-            For Each tag As String In New String() {"FileInfo", "FolderInfo"}
-                dialog.livSummary.Items.Cast(Of ListViewItem)().First(Function(lvi) lvi.SubItems(2).Text = tag).Selected = True
+            Dim tags As String() = {"FileInfo", "FolderInfo"}
+            For i As Integer = 0 To tags.Length - 1
+                dialog.livSummary.Items.Cast(Of ListViewItem)().First(Function(lvi) lvi.SubItems(2).Text = tags(i)).Selected = True
                 Application.DoEvents()
                 dialog.btnOpen.PerformClick()
+                Assert.True(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = i + 1))
             Next
-            Assert.True(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 2))
             Assert.Empty(answers.Messages)
         End Using
         Dim folderRow As String = dialog.livSummary.Items.Cast(Of ListViewItem)().First(Function(lvi) lvi.SubItems(2).Text = "FolderInfo").Text
