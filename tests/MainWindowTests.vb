@@ -323,6 +323,7 @@ Public Class MainWindowTests
                 ClickButton(main, main.tbbRestoreRegistry)
             End Using
             Assert.Equal(New String() {"Kept"}, Names(main.livUninstaller))
+            WaitForSizes(main)
             Assert.Equal("Kept", Registry.LocalMachine.OpenSubKey(UninstallKeyPath & "\Kept").GetValue("DisplayName"))
         Finally
             main.Close()

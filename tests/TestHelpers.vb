@@ -38,11 +38,15 @@ Friend Module TestData
         End If
     End Sub
 
-    ''' <summary>Shows the main window as the program starts it, with the list loaded.</summary>
+    ''' <summary>
+    ''' Shows the main window as the program starts it, with the list loaded and the sizes filled:
+    ''' under Mono, the size thread closing a subkey also closes the test's own handles to it.
+    ''' </summary>
     Friend Function StartMain() As frmMain
         Dim main As New frmMain
         main.Show()
         Application.DoEvents()
+        WaitForSizes(main)
         Return main
     End Function
 
