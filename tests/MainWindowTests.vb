@@ -65,7 +65,6 @@ Public Class MainWindowTests
         Dim main As frmMain = StartMain()
         Try
             Dim lv As ListView = main.livUninstaller
-            WaitForSizes(main)
             Assert.Equal((1.5).ToString("0.00"), Row(lv, "Folder").SubItems(1).Text)
             Assert.Equal((2).ToString("0.00"), Row(lv, "Estimated").SubItems(1).Text)
             Assert.Equal("", Row(lv, "Unknown").SubItems(1).Text)
@@ -142,7 +141,6 @@ Public Class MainWindowTests
         AddProgram("Small", "DisplayName", "Beta", "UninstallString", "b", "EstimatedSize", 2048)
         Dim main As frmMain = StartMain()
         Try
-            WaitForSizes(main)
             Raise(main.livUninstaller, "OnColumnClick", New ColumnClickEventArgs(1))
             Assert.Equal(New String() {"Beta", "alpha"}, Names(main.livUninstaller))
             Raise(main.livUninstaller, "OnColumnClick", New ColumnClickEventArgs(1))
