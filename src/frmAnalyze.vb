@@ -27,11 +27,11 @@ Public Class frmAnalyze
     End Sub
 
     Private Sub frmAnalyze_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
-        ' Waits until the aborted scan thread reaches Stopped. DoEvents keeps the message loop
+        ' Waits until the aborted scan thread has ended. DoEvents keeps the message loop
         ' running meanwhile.
         If Not ScanThread Is Nothing AndAlso ScanThread.ThreadState <> Threading.ThreadState.Stopped Then
             ScanThread.Abort()
-            Do Until ScanThread.ThreadState = Threading.ThreadState.Stopped
+            Do While ScanThread.IsAlive
                 Application.DoEvents()
             Loop
         End If

@@ -50,7 +50,7 @@ Public Class frmMain
             If Not getAppSizeThread Is Nothing Then
                 If getAppSizeThread.ThreadState <> System.Threading.ThreadState.Stopped Then
                     getAppSizeThread.Abort()
-                    While getAppSizeThread.ThreadState <> System.Threading.ThreadState.Stopped
+                    While getAppSizeThread.IsAlive
                         Application.DoEvents()
                     End While
                 End If

@@ -167,6 +167,30 @@ Public Class AnalyzeTests
         dialog.Close()
     End Sub
 
+    <Fact>
+    Public Sub Close_AfterStopEndsTheDialogAndTheMainWindowAnswers()
+        ' Enough Start Menu folders that the scan still runs when Stop is clicked.
+        SetFolders()
+        For i As Integer = 1 To 2000
+            Folder("Programs/Vendor" & i & "/Tools")
+        Next
+        AddProgram("WidgetApp", "DisplayName", "Widget", "UninstallString", "widget-uninstall")
+        Assert.True(EndsInTime(Sub()
+                                   Dim dialog As frmAnalyze = OpenAnalyze("Widget")
+                                   dialog.btnAnalyze.PerformClick()
+                                   dialog.btnAnalyze.PerformClick()
+                                   Dim scan As Threading.Thread = ThreadOf(dialog, "ScanThread")
+                                   Assert.True(WaitFor(Function() Not scan.IsAlive))
+                                   Assert.NotEqual(0, scan.ThreadState And (Threading.ThreadState.Aborted Or Threading.ThreadState.AbortRequested))
+                                   dialog.Close()
+                                   Assert.False(dialog.Visible)
+                                   main.MenuRefresh.PerformClick()
+                                   Assert.Equal(New String() {"Widget"}, Names(main.livUninstaller))
+                                   main.Close()
+                               End Sub))
+        main = Nothing
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not main Is Nothing Then main.Close()
         Registry.CurrentUser.DeleteSubKeyTree(ShellFoldersPath, False)

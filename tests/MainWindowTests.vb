@@ -218,6 +218,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub Exit_WhileSizesAreStillFilledEndsTheProgram()
+        ' Enough files in each install folder that the sizes are still being filled at Exit.
+        Dim install As String = NewTempFolder()
+        For i As Integer = 1 To 2000
+            File.WriteAllText(Path.Combine(install, i & ".dll"), "")
+        Next
+        For i As Integer = 1 To 50
+            AddProgram("App" & i, "DisplayName", "App" & i, "UninstallString", "a", "InstallLocation", install)
+        Next
+        Assert.True(EndsInTime(Sub()
+                                   Dim main As New frmMain
+                                   main.Show()
+                                   Assert.True(ThreadOf(main, "getAppSizeThread").IsAlive)
+                                   ClickButton(main, main.tbbExit)
+                                   Assert.False(main.Visible)
+                               End Sub))
+    End Sub
+
+    <Fact>
     Public Sub Uninstall_RunsTheCommandThenAnalyzeAndDropsTheEntryOnceItsKeyIsGone()
         Dim script As String = Path.Combine(NewTempFolder(), "uninstall.sh")
         Dim keyFolder As String = "/etc/mono/registry/LocalMachine/" & UninstallKeyPath.Replace("\", "/").ToLower() & "/gone"

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The registry and files the tests make: programs in the Uninstall key, and the list the program
 ''' saves beside itself. Each test starts from an empty Uninstall key.
@@ -61,11 +59,37 @@ Friend Module TestData
         Return True
     End Function
 
+    ''' <summary>
+    ''' Runs the action on a thread of its own, which owns the forms the action makes, and says whether
+    ''' it ended within ten seconds; a failure in it fails the test. If it hangs, that thread is left
+    ''' behind: the test fails and the run goes on.
+    ''' </summary>
+    Friend Function EndsInTime(ByVal action As Action) As Boolean
+        Dim failure As Exception = Nothing
+        Dim worker As New Threading.Thread(Sub()
+                                               Try
+                                                   action()
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                           End Sub)
+        worker.IsBackground = True
+        worker.SetApartmentState(Threading.ApartmentState.STA)
+        worker.Start()
+        Dim ended As Boolean = worker.Join(10000)
+        If Not failure Is Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+        Return ended
+    End Function
+
     ''' <summary>Waits until the background thread that fills Est.Size(MB) has ended.</summary>
     Friend Sub WaitForSizes(ByVal main As frmMain)
-        Dim field As FieldInfo = GetType(frmMain).GetField("getAppSizeThread", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Assert.True(WaitFor(Function() Not CType(field.GetValue(main), Threading.Thread).IsAlive))
+        Assert.True(WaitFor(Function() Not ThreadOf(main, "getAppSizeThread").IsAlive))
     End Sub
+
+    ''' <summary>A form's background thread, kept in a private field.</summary>
+    Friend Function ThreadOf(ByVal form As Form, ByVal field As String) As Threading.Thread
+        Return CType(form.GetType().GetField(field, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), Threading.Thread)
+    End Function
 
     Friend Function Names(ByVal lv As ListView) As String()
         Return lv.Items.Cast(Of ListViewItem)().Select(Function(lvi) lvi.Text).ToArray()
