@@ -22,7 +22,13 @@ Public Class AnalyzeTests
         common.SetValue("Common Programs", Folder("CommonPrograms"))
         common.SetValue("Common Desktop", Folder("CommonDesktop"))
         common.SetValue("Common AppData", Folder("CommonAppData"))
-        Registry.LocalMachine.CreateSubKey(CurrentVersionPath).SetValue("ProgramFilesDir", Folder("ProgramFiles"))
+        Dim currentVersion As RegistryKey = Registry.LocalMachine.CreateSubKey(CurrentVersionPath)
+        currentVersion.SetValue("ProgramFilesDir", Folder("ProgramFiles"))
+        ' Saved now: Mono otherwise saves a changed key when a scan closes it, and a scan that Stop
+        ' aborts while saving may leave the key's file open.
+        For Each key As RegistryKey In New RegistryKey() {user, common, currentVersion}
+            key.Flush()
+        Next
     End Sub
 
     Private Function Folder(ByVal relative As String) As String
