@@ -150,6 +150,7 @@ Public Class Analyze
         Dim lvi As New ListViewItem(New String() {strItem, strSearchItem, strTag})
         lvi.ImageIndex = Array.IndexOf(New String() {"FolderInfo", "FileInfo", "StartMenu", "Shortcut", "RegistryInfo"}, strTag)
         lvi.Checked = True
-        objFrmAnalyze.livSummary.Items.Add(lvi)
+        ' The scan runs on a thread of its own; the row is added on the dialog's thread.
+        objFrmAnalyze.Invoke(New MethodInvoker(Sub() objFrmAnalyze.livSummary.Items.Add(lvi)))
     End Sub
 End Class

@@ -187,16 +187,20 @@ Public Class frmAnalyze
     Private Sub Search()
         Me.objAnalyze.SearchFilesAndDirectorys()
         Me.objAnalyze.SearchRegistry()
-        System.Windows.Forms.Application.DoEvents()
-        Me.btnAnalyze.Text = "Analyze"
-        ' Only checked rows count. If none are checked, the form closes after the message.
-        If Me.livSummary.CheckedItems.Count > 0 Then
-            Me.btnRemove.Enabled = True
-            Me.StatusBar1.Text = "ItemCount: " & Me.livSummary.Items.Count
-        Else
-            MessageBox.Show("Analysis complete. The associated file and registry key were not found.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Close()
-        End If
+        ' The scan thread ends here; the form is changed, and closed, on its own thread.
+        Me.BeginInvoke(New MethodInvoker(
+            Sub()
+                System.Windows.Forms.Application.DoEvents()
+                Me.btnAnalyze.Text = "Analyze"
+                ' Only checked rows count. If none are checked, the form closes after the message.
+                If Me.livSummary.CheckedItems.Count > 0 Then
+                    Me.btnRemove.Enabled = True
+                    Me.StatusBar1.Text = "ItemCount: " & Me.livSummary.Items.Count
+                Else
+                    MessageBox.Show("Analysis complete. The associated file and registry key were not found.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Me.Close()
+                End If
+            End Sub))
     End Sub
 #End Region
 

@@ -114,11 +114,15 @@ Public Class AnalyzeTests
         AddProgram("Gone", "DisplayName", "Gone", "UninstallString", "g", "InstallLocation", "/no/such/folder")
         Dim dialog As frmAnalyze = OpenAnalyze("Gone")
         Registry.LocalMachine.DeleteSubKeyTree(UninstallKeyPath & "\Gone")
+        ' The scan runs on a thread of its own, but the dialog's controls change on the dialog's thread.
+        Dim changedOn As New List(Of Threading.Thread)
+        AddHandler dialog.btnAnalyze.TextChanged, Sub() changedOn.Add(Threading.Thread.CurrentThread)
         Using answers As New DialogAnswers("OK")
             dialog.btnAnalyze.PerformClick()
             Assert.True(WaitFor(Function() Not dialog.Visible))
             Assert.Equal("Analysis complete. The associated file and registry key were not found.", answers.Messages.Single())
         End Using
+        Assert.Equal(New Threading.Thread() {Threading.Thread.CurrentThread, Threading.Thread.CurrentThread}, changedOn.ToArray())
         Assert.Equal(0, dialog.livSummary.Items.Count)
     End Sub
 
