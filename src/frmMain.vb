@@ -359,6 +359,11 @@ Public Class frmMain
     Private Sub MenuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuRefresh.Click
         Me.Cursor = Cursors.WaitCursor
         lblProCount.Text = ""
+        ' A size thread still filling the old list is stopped before the list is cleared.
+        If Not getAppSizeThread Is Nothing AndAlso getAppSizeThread.IsAlive Then
+            getAppSizeThread.Abort()
+            getAppSizeThread.Join()
+        End If
         livUninstaller.Items.Clear()
         ' Image 0 is kept and both lists are trimmed together. A ListView item uses one ImageIndex
         ' for its small and large icons, so the two lists must stay the same length.
@@ -381,7 +386,7 @@ Public Class frmMain
 
         Try
             ' Sizes are filled in after the list is shown, so loading does not wait for them. A
-            ' new thread is started on every refresh.
+            ' new thread is started on every refresh, once the one before it has stopped.
             getAppSizeThread = New Thread(AddressOf AppSize)
             getAppSizeThread.Start()
         Catch ex As Exception

@@ -218,18 +218,22 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Exit_WhileSizesAreStillFilledEndsTheProgram()
-        ' Enough files in each install folder that the sizes are still being filled at Exit.
+    Public Sub RefreshAndExit_WhileSizesAreStillFilledStopTheSizeThread()
+        ' Few programs, each with enough files that one size outlasts a Refresh, and all of them outlast Exit.
         Dim install As String = NewTempFolder()
-        For i As Integer = 1 To 2000
+        For i As Integer = 1 To 20000
             File.WriteAllText(Path.Combine(install, i & ".dll"), "")
         Next
-        For i As Integer = 1 To 50
+        For i As Integer = 1 To 3
             AddProgram("App" & i, "DisplayName", "App" & i, "UninstallString", "a", "InstallLocation", install)
         Next
         Assert.True(EndsInTime(Sub()
                                    Dim main As New frmMain
                                    main.Show()
+                                   Dim sizes As Threading.Thread = ThreadOf(main, "getAppSizeThread")
+                                   Assert.True(sizes.IsAlive)
+                                   ClickButton(main, main.tbbRefresh)
+                                   Assert.False(sizes.IsAlive)
                                    Assert.True(ThreadOf(main, "getAppSizeThread").IsAlive)
                                    ClickButton(main, main.tbbExit)
                                    Assert.False(main.Visible)
