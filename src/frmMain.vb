@@ -337,7 +337,7 @@ Public Class frmMain
         ' The entry is dropped only when its registry subkey is gone, meaning the uninstaller
         ' really removed it.
         If Not objUninstaller.IsExistSubKey(objLVI.SubItems(4).Text) Then
-            livUninstaller.SelectedItems(0).Remove()
+            objLVI.Remove()
         End If
         lblProCount.Text = livUninstaller.Items.Count & " Programs"
     End Sub

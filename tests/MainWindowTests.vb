@@ -251,8 +251,10 @@ Public Class MainWindowTests
         Dim main As frmMain = StartMain()
         Try
             Dim analyzed As New List(Of String)
+            ' The selection moves to Stays while the dialog is open: the entry uninstalled is the one dropped.
             Dim closeAnalyze As Action(Of Form) = Sub(dialog)
                                                       analyzed.Add(CType(dialog, frmAnalyze).lblApp.Text)
+                                                      Row(main.livUninstaller, "Stays").Selected = True
                                                       dialog.Close()
                                                   End Sub
             Using answers As New DialogAnswers(closeAnalyze, "OK", closeAnalyze)
