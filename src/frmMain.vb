@@ -217,7 +217,7 @@ Public Class frmMain
         ' case-insensitive substring test.
         Static intIndex As Short = -1
         Dim i As Short
-        For i = 0 To livUninstaller.Items.Count
+        For i = 0 To livUninstaller.Items.Count - 1
             intIndex = intIndex + 1
             If intIndex >= livUninstaller.Items.Count Then
                 intIndex = 0
