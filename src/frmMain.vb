@@ -42,11 +42,15 @@ Public Class frmMain
 
     Private Sub frmMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Try
-            objUninstaller.WriteDatFile(livUninstaller)
+            Try
+                objUninstaller.WriteDatFile(livUninstaller)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
             Application.DoEvents()
             objUninstaller.CloseReg()
-            ' The Exit button also calls this directly. Every step sits inside one Try, so an
-            ' exception in any step ends the cleanup silently.
+            ' The Exit button also calls this directly. A list that cannot be saved is reported and
+            ' the cleanup goes on; an exception in a later step ends the cleanup silently.
             If Not getAppSizeThread Is Nothing Then
                 If getAppSizeThread.ThreadState <> System.Threading.ThreadState.Stopped Then
                     getAppSizeThread.Abort()
