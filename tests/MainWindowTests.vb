@@ -221,9 +221,8 @@ Public Class MainWindowTests
     Public Sub RefreshAndExit_WhileSizesAreStillFilledStopTheSizeThread()
         ' Few programs, each with enough files that one size outlasts a Refresh, and all of them outlast Exit.
         Dim install As String = NewTempFolder()
-        For i As Integer = 1 To 20000
-            File.WriteAllText(Path.Combine(install, i & ".dll"), "")
-        Next
+        ' Made by the shell: under MONO_IOMAP, Mono looks for each new file among all in its folder first.
+        Process.Start("sh", "-c ""cd '" & install & "' && seq -f %g.dll 20000 | xargs touch""").WaitForExit()
         For i As Integer = 1 To 3
             AddProgram("App" & i, "DisplayName", "App" & i, "UninstallString", "a", "InstallLocation", install)
         Next
