@@ -78,9 +78,7 @@ Public Class frmAnalyze
                 End If
                 Select Case lvi.SubItems(2).Text
                     Case "RegistryInfo"
-                        Dim bln As Boolean
-                        bln = Me.objAnalyze.RemoveRegSubKey(lvi.Text)
-                        If bln Then
+                        If Me.objAnalyze.RemoveRegSubKey(lvi.Text) Then
                             lvi.Remove()
                         End If
                     Case "FileInfo", "StartMenu", "Shortcut"
