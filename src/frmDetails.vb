@@ -28,7 +28,7 @@ Public Class frmDetails
         Dim i As Int32
         ' Combo entries keep the main list's order, so a combo index is also an index into
         ' livUninstaller; the lookup in cboPrograms_SelectedIndexChanged relies on this.
-        For i = 0 To objFrmMain.livUninstaller.Items.Count - 1 Step 1
+        For i = 0 To objFrmMain.livUninstaller.Items.Count - 1
             cboPrograms.Items.Add(objFrmMain.livUninstaller.Items(i).Text)
         Next
         'Select the same item that was selected on the frmMain
@@ -62,9 +62,6 @@ Public Class frmDetails
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        Finally
-
         End Try
 
     End Sub
