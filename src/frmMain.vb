@@ -252,11 +252,11 @@ Public Class frmMain
         Call MenuChecked(CType(sender, MenuItem))
     End Sub
 
-    Private Sub MenuChecked(ByVal MenuItemName As MenuItem)
+    Private Sub MenuChecked(ByVal ChosenItem As MenuItem)
         MenuRLarge.Checked = False
         MenuRList.Checked = False
         MenuRReport.Checked = False
-        Select Case MenuItemName.Text
+        Select Case ChosenItem.Text
             Case "Large Icons"
                 livUninstaller.View = View.LargeIcon
                 menuLarge.Checked = True
