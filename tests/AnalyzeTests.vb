@@ -1,4 +1,4 @@
-''' <summary>The Analyze dialog's jobs, through frmAnalyze opened on the main list's selection.</summary>
+''' <summary>The Analyze dialog, through frmAnalyze opened on the main list's selection.</summary>
 Public Class AnalyzeTests
     Implements IDisposable
 

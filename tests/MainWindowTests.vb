@@ -1,4 +1,4 @@
-''' <summary>The main window's jobs, through frmMain as the program starts it.</summary>
+''' <summary>The main window, through frmMain as the program starts it.</summary>
 Public Class MainWindowTests
     Public Sub New()
         ResetPrograms()

@@ -1,4 +1,4 @@
-''' <summary>The trial check that frmMain_Load runs first (job 2).</summary>
+''' <summary>The trial check that frmMain_Load runs first.</summary>
 Public Class TrialTests
     ''' <summary>Sets or, for Nothing, deletes FirstRun. Mono drops every open handle to a key that one closes, so each use opens it anew.</summary>
     Private Shared Sub SetFirstRun(ByVal value As Object)
