@@ -209,7 +209,7 @@ Public Class frmMain
             End If
         ElseIf AcclExplorerBar1.Bars.Count = 4 AndAlso args.Item Is AcclExplorerBar1.Bars(1).Items(5) Then
             Call MenuDetails_Click(Me, Nothing)
-        ElseIf args.Item.Bar.Text Is "Option" Then
+        ElseIf args.Item.Bar.Text = "Option" Then
             ' The new check state is stored inverted, then the list is passed to IsNewApp again.
             objUninstaller.NotMarkedRED = Not CType(args.Item, ExplorerBarCheckButtonItem).Checked
             objUninstaller.IsNewApp(livUninstaller)
