@@ -22,6 +22,7 @@ Public Class Analyze
     End Sub
 
     Public Sub SearchFilesAndDirectorys()
+        lstFolders.Clear()
         If strInstallLocation <> "" AndAlso Directory.Exists(strInstallLocation) Then
             AddFolder(strInstallLocation, "Install Location")
         End If

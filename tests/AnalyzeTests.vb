@@ -106,6 +106,12 @@ Public Class AnalyzeTests
         Assert.Equal(expected.Select(Function(t) t.ToLower()).OrderBy(Function(t) t).ToArray(), Rows(dialog))
         Assert.All(dialog.livSummary.Items.Cast(Of ListViewItem)(), Sub(lvi) Assert.True(lvi.Checked))
         Assert.True(dialog.btnRemove.Enabled)
+        ' A second press of Analyze in the same dialog lists the same rows, the found folders too.
+        Dim firstScan As String() = Rows(dialog)
+        dialog.btnAnalyze.PerformClick()
+        Assert.True(WaitFor(Function() dialog.btnAnalyze.Text = "Analyze"))
+        Application.DoEvents()
+        Assert.Equal(firstScan, Rows(dialog))
         dialog.Close()
     End Sub
 
