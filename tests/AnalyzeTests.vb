@@ -77,11 +77,16 @@ Public Class AnalyzeTests
 
     Private Function Analyze(ByVal name As String) As frmAnalyze
         Dim dialog As frmAnalyze = OpenAnalyze(name)
+        Scan(dialog)
+        Return dialog
+    End Function
+
+    ''' <summary>Presses Analyze and waits until the scan has ended.</summary>
+    Private Shared Sub Scan(ByVal dialog As frmAnalyze)
         dialog.btnAnalyze.PerformClick()
         Assert.True(WaitFor(Function() dialog.btnAnalyze.Text = "Analyze"))
         Application.DoEvents()
-        Return dialog
-    End Function
+    End Sub
 
     Private Shared Function Rows(ByVal dialog As frmAnalyze) As String()
         Return dialog.livSummary.Items.Cast(Of ListViewItem)().Select(Function(lvi) (lvi.SubItems(2).Text & " " & lvi.Text).ToLower()).OrderBy(Function(t) t).ToArray()
@@ -108,9 +113,7 @@ Public Class AnalyzeTests
         Assert.True(dialog.btnRemove.Enabled)
         ' A second press of Analyze in the same dialog lists the same rows, the found folders too.
         Dim firstScan As String() = Rows(dialog)
-        dialog.btnAnalyze.PerformClick()
-        Assert.True(WaitFor(Function() dialog.btnAnalyze.Text = "Analyze"))
-        Application.DoEvents()
+        Scan(dialog)
         Assert.Equal(firstScan, Rows(dialog))
         dialog.Close()
     End Sub
